@@ -155,7 +155,7 @@ Partial Class Form1
         ' 
         AcceptButton = btnCalculate
         AutoScaleDimensions = New SizeF(8F, 20F)
-        AutoScaleMode = AutoScaleMode.Font
+        AutoScaleMode = AutoScaleMode.None
         CancelButton = btnClear
         ClientSize = New Size(328, 371)
         Controls.Add(btnExit)
