@@ -19,7 +19,6 @@ Public Class Form1
         ' TryParse sets this to 0 when parsing fails, so the > 0 check also rejects non-numeric
         ' text.
         Dim intPieces As Integer = 0
-        Dim strPay As String = ""
         Dim decPay As Decimal = 0
 
         'Validate data entered on form
